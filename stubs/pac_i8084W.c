@@ -45,7 +45,6 @@ typedef struct {
 } signal_t;
 
 static channel_t channels[SLOTS][CHANNELS];
-static int loaded;
 
 static void recover_defaults(int slot)
 {
@@ -60,16 +59,14 @@ static void recover_defaults(int slot)
     }
 }
 
-static void load(void)
+/* Every slot holds the defaults from the moment the library is loaded. */
+__attribute__((constructor)) static void load(void)
 {
-    if (!loaded) {
-        for (int s = 0; s < SLOTS; s++)
-            recover_defaults(s);
-        loaded = 1;
-    }
+    for (int s = 0; s < SLOTS; s++)
+        recover_defaults(s);
 }
 
-#define CHECK_SLOT(slot, fail) do { load(); if ((slot) < 0 || (slot) >= SLOTS) return fail; } while (0)
+#define CHECK_SLOT(slot, fail) do { if ((slot) < 0 || (slot) >= SLOTS) return fail; } while (0)
 #define CHECK(slot, channel, fail) do { CHECK_SLOT(slot, fail); if ((channel) < 0 || (channel) >= CHANNELS) return fail; } while (0)
 
 /* Reads the signals file for one slot; every channel that it does not list stays 0. */
@@ -98,14 +95,17 @@ static void read_signals(int slot, signal_t out[CHANNELS])
     fclose(f);
 }
 
-static long long count_of(int slot, int channel)
+static signal_t signal_of(int slot, int channel)
 {
     signal_t sig[CHANNELS];
     read_signals(slot, sig);
-    return sig[channel].pulses - channels[slot][channel].cleared_at;
+    return sig[channel];
 }
 
-int pac_i8084W_ClrAllCnt(int slot);
+static long long count_of(int slot, int channel)
+{
+    return signal_of(slot, channel).pulses - channels[slot][channel].cleared_at;
+}
 
 static int read_signed(int slot, int channel, int32_t *count, int32_t *overflow)
 {
@@ -121,6 +121,8 @@ int pac_i8084W_InitDriver(int slot)
     CHECK_SLOT(slot, -1);
     return 0;
 }
+
+int pac_i8084W_ClrAllCnt(int slot);
 
 void pac_i8084W_RecoverDefaultSetting(int slot)
 {
@@ -187,18 +189,14 @@ int pac_i8084W_ReadCntUp(int slot, int channel, uint32_t *count, uint32_t *overf
 int pac_i8084W_ReadFreqInFloat(int slot, int channel, float *frequency)
 {
     CHECK(slot, channel, -1);
-    signal_t sig[CHANNELS];
-    read_signals(slot, sig);
-    *frequency = (float)sig[channel].frequency;
+    *frequency = (float)signal_of(slot, channel).frequency;
     return 0;
 }
 
 int pac_i8084W_ReadFreq(int slot, int channel, uint32_t *frequency)
 {
     CHECK(slot, channel, -1);
-    signal_t sig[CHANNELS];
-    read_signals(slot, sig);
-    *frequency = (uint32_t)(sig[channel].frequency + 0.5);
+    *frequency = (uint32_t)(signal_of(slot, channel).frequency + 0.5);
     return 0;
 }
 
@@ -290,9 +288,7 @@ int pac_i8084W_ReadDIXorLPF(int slot, int *di)
 int pac_i8084W_ClrCnt(int slot, int channel)
 {
     CHECK(slot, channel, -1);
-    signal_t sig[CHANNELS];
-    read_signals(slot, sig);
-    channels[slot][channel].cleared_at = sig[channel].pulses;
+    channels[slot][channel].cleared_at = signal_of(slot, channel).pulses;
     return 0;
 }
 
