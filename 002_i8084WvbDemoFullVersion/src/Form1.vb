@@ -18,7 +18,7 @@ Partial Public Class Form1
     Dim slot As Integer
     Dim channel As Integer
     ''' <summary>
-    ''' Holds the last mode read for each channel of whichever slot was filled last. The read
+    ''' Holds the last mode read for each channel of the selected slot. The read
     ''' handler uses it to choose the matching ReadCount overload.
     ''' </summary>
     Dim opModeArray(CHANNEL_COUNT - 1) As _i8084W.OperationMode
@@ -69,8 +69,8 @@ Partial Public Class Form1
             initialized(i) = False
         Next
 
-        ' The library version and date do not depend on the slot, so only the firmware version
-        ' is refreshed when the slot changes.
+        ' The library version and date do not depend on the slot, so of these three only the
+        ' firmware version is refreshed when the slot changes.
         lvBasics.Items(0).SubItems(1).Text = i8084W.GetLibraryVersion()
         lvBasics.Items(1).SubItems(1).Text = i8084W.GetLibraryDate()
         lvBasics.Items(2).SubItems(1).Text = i8084W.GetFirmwareVersion(slot)
@@ -88,6 +88,7 @@ Partial Public Class Form1
         lbFreq.Text = slot.ToString()
         lbReadings.Text = slot.ToString()
         lbDI.Text = slot.ToString()
+        FillAllTables(slot)
     End Sub
 
     Private Sub button1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles button1.Click

@@ -124,6 +124,12 @@ Public Class FormTests
         i8084W.ReadOperationMode(3, 0, onSlot3)
         i8084W.ReadOperationMode(1, 0, onSlot1)
         Assert.Equal({OperationMode.Frequency, OperationMode.Up}, {onSlot3, onSlot1})
+
+        ' Back on slot 1, its own modes are shown and choose how its channels are read.
+        UseSignals("1 0 9 0 0", "3 0 0 40 0")
+        Choose("cbbSlot", 0)
+        Click("button9")
+        Assert.Equal({"Up", "9"}, {Cell("lvMode", 0, 1), Cell("lvReadings", 0, 2)})
     End Sub
 
     <Fact>

@@ -141,6 +141,12 @@ namespace i8084W_csDemo_FullVersion.Tests
             i8084W.ReadOperationMode(3, 0, ref onSlot3);
             i8084W.ReadOperationMode(1, 0, ref onSlot1);
             Assert.Equal(new[] { OperationMode.Frequency, OperationMode.Up }, new[] { onSlot3, onSlot1 });
+
+            // Back on slot 1, its own modes are shown and choose how its channels are read.
+            UseSignals("1 0 9 0 0", "3 0 0 40 0");
+            Choose("cbbSlot", 0);
+            Click("button9");
+            Assert.Equal(new[] { "Up", "9" }, new[] { Cell("lvMode", 0, 1), Cell("lvReadings", 0, 2) });
         }
 
         [Fact]

@@ -202,8 +202,7 @@ namespace i8084W_csDemo_FullVersion
         #region "Events of Basics"
 
         /// <summary>
-        /// Changing the slot only relabels the tabs. The tables and the mode caches keep the
-        /// previous slot's values until FillAllTables runs again.
+        /// Changing the slot relabels the tabs and re-reads the new slot's tables and mode caches.
         /// </summary>
         private void cbbSlot_SelectedIndexChanged(object sender, System.EventArgs e)
         {
@@ -226,6 +225,8 @@ namespace i8084W_csDemo_FullVersion
 
             // DI
             this.lbDI.Text = slot.ToString();
+
+            FillAllTables(slot);
         }
         private void button1_Click(object sender, System.EventArgs e)
         {
