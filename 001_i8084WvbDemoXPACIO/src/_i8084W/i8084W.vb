@@ -151,8 +151,7 @@ Public Class i8084W
     End Function
 
     Public Shared Function GetLibraryVersion() As String
-        Dim libraryVersion As Integer = i8084W.LANNOTRA_i8084W._GetLibVersion()
-        Return libraryVersion.ToString("X")
+        Return i8084W.LANNOTRA_i8084W._GetLibVersion().ToString("X")
     End Function
 
     Public Shared Function GetLibraryDate() As String

@@ -217,13 +217,10 @@ Partial Public Class i8084W
         Select Case opMode
             Case _i8084W.OperationMode.DirectionPulse
                 retVal = LANNOTRA_i8084W._ReadCountPulseDirection(slot, channel, count, status)
-                Exit Select
             Case _i8084W.OperationMode.UpDown
                 retVal = LANNOTRA_i8084W._ReadCountUpDown(slot, channel, count, status)
-                Exit Select
             Case _i8084W.OperationMode.Quadrant
                 retVal = LANNOTRA_i8084W._ReadCountABPhase(slot, channel, count, status)
-                Exit Select
             Case _i8084W.OperationMode.Frequency
                 ' Thrown before any driver call, so count and countStatus are left unchanged.
                 Throw New System.Exception("Use ReadFrequency() Instead!")
