@@ -519,7 +519,7 @@ namespace i8084W_csDemo_FullVersion
             {
                 System.Int32 s32Count = 0;
                 System.UInt32 u32Count = 0;
-                System.Single s32Freq = 0;
+                System.Single f32Freq = 0;
                 System.UInt32 u32Freq = 0;
                 XPAC_IO._i8084W.CountStatus countStatus = XPAC_IO._i8084W.CountStatus.Normal;
 
@@ -552,8 +552,8 @@ namespace i8084W_csDemo_FullVersion
                         // overload is selected by the type of the ref variable.
                         if (freqModeArray[ch] == XPAC_IO._i8084W.FrequencyMode.HighSpeed)
                         {
-                            XPAC_IO.i8084W.ReadFrequency(slot, ch, ref s32Freq);
-                            lvReadings.Items[ch].SubItems[2].Text = s32Freq.ToString();
+                            XPAC_IO.i8084W.ReadFrequency(slot, ch, ref f32Freq);
+                            lvReadings.Items[ch].SubItems[2].Text = f32Freq.ToString();
                         }
                         else
                         {
@@ -580,16 +580,16 @@ namespace i8084W_csDemo_FullVersion
         #region "Events of DI"
         private void button11_Click(object sender, System.EventArgs e)
         {
-            // This is an Int32 despite the u16 prefix. Only bits 0 to 7 are examined.
-            System.Int32 u16DI = 0;
+            // Only bits 0 to 7 are examined.
+            System.Int32 s32DI = 0;
 
-            // Read Digital inputs and store them in the variable u16DI
-            XPAC_IO.i8084W.ReadDI(slot, ref u16DI);
+            // Read Digital inputs and store them in the variable s32DI
+            XPAC_IO.i8084W.ReadDI(slot, ref s32DI);
 
             for (int bit = 0; bit < CHANNEL_COUNT; bit++)
             {
-                // Read the digital input status by analyzing every bit in u16DI
-                int v = (1 & (u16DI >> bit));
+                // Read the digital input status by analyzing every bit in s32DI
+                int v = (1 & (s32DI >> bit));
 
                 if (v == 1)
                     lvDI.Items[bit].SubItems[1].Text = v.ToString();
@@ -599,15 +599,15 @@ namespace i8084W_csDemo_FullVersion
         }
         private void button12_Click(object sender, System.EventArgs e)
         {
-            System.Int32 u16FilteredDI = 0;
+            System.Int32 s32FilteredDI = 0;
 
-            // Read Filtered Digital inputs and store them in the variable u16FilteredDI
-            XPAC_IO.i8084W.ReadLowPassFilteredDI(slot, ref u16FilteredDI);
+            // Read Filtered Digital inputs and store them in the variable s32FilteredDI
+            XPAC_IO.i8084W.ReadLowPassFilteredDI(slot, ref s32FilteredDI);
 
             for (int bit = 0; bit < CHANNEL_COUNT; bit++)
             {
-                // Read the filtered digital input status by analyzing every bit in u16FilteredDI
-                int v = (1 & (u16FilteredDI >> bit));
+                // Read the filtered digital input status by analyzing every bit in s32FilteredDI
+                int v = (1 & (s32FilteredDI >> bit));
 
                 if (v == 1)
                     lvDI.Items[bit].SubItems[2].Text = v.ToString();
